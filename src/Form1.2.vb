@@ -3527,7 +3527,7 @@ Partial Public Class Form1
             ' ends a segment, so it returns that value's depth. When a value repeats along the
             ' row, the first depth where it appears is returned.
             If BMPefficiency_input <= RunOffData(0) Then
-                Runoff_Output = BMPefficiency_input / RunOffData(0) * RunoffArray(0)
+                If RunOffData(0) <> 0 Then Runoff_Output = BMPefficiency_input / RunOffData(0) * RunoffArray(0)
                 If bmp = 4 Or bmp = 5 Then
                     ' Volume reduction at the depth just found, on the same line through the
                     ' origin as the volume row. Example: a Runoff_Output of 0.05 with a first

@@ -23,4 +23,19 @@ Public Class Form1Tests
         Assert.Equal(Color.Silver, Window.ListBox3.ForeColor)
         Assert.Equal(Color.Silver, Window.ListBox5.ForeColor)
     End Sub
+
+    <Fact>
+    Public Sub CalculateWithPollutantTN()
+        Using catcher As New MessageCatcher()
+            Window.ListBox2.SelectedIndex = 0
+            Window.Button2.PerformClick()
+            Assert.Equal(2, catcher.Messages.Count)
+            Assert.Contains("Currently there is no TN data", catcher.Messages(1))
+        End Using
+        Assert.True(Window.Visible)
+        Assert.Equal({"0", "0"}, {Window.TextBox16.Text, Window.TextBox18.Text})
+        Assert.Equal({"0", "0"}, {Window.TextBox15.Text, Window.TextBox17.Text})
+        Assert.Equal(Color.Silver, Window.TextBox15.ForeColor)
+        Assert.Equal(Color.Silver, Window.TextBox17.ForeColor)
+    End Sub
 End Class
