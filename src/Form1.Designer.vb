@@ -326,7 +326,6 @@ Partial Class Form1
         Me.TextBox20.Size = New System.Drawing.Size(260, 20)
         Me.TextBox20.TabStop = False
         Me.TextBox20.Text = "Volume reduction at the BMP size"
-        Me.TextBox20.Visible = False
         '
         'TextBox5
         '
@@ -336,7 +335,6 @@ Partial Class Form1
         Me.TextBox5.Size = New System.Drawing.Size(80, 20)
         Me.TextBox5.TabIndex = 11
         Me.TextBox5.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
-        Me.TextBox5.Visible = False
         '
         'TextBox21
         '
@@ -348,7 +346,6 @@ Partial Class Form1
         Me.TextBox21.Size = New System.Drawing.Size(60, 20)
         Me.TextBox21.TabStop = False
         Me.TextBox21.Text = "%"
-        Me.TextBox21.Visible = False
         '
         'TextBox10
         '
@@ -391,7 +388,6 @@ Partial Class Form1
         Me.TextBox22.Size = New System.Drawing.Size(260, 20)
         Me.TextBox22.TabStop = False
         Me.TextBox22.Text = "Volume reduction at that depth"
-        Me.TextBox22.Visible = False
         '
         'TextBox19
         '
@@ -401,7 +397,6 @@ Partial Class Form1
         Me.TextBox19.Size = New System.Drawing.Size(80, 20)
         Me.TextBox19.TabIndex = 13
         Me.TextBox19.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
-        Me.TextBox19.Visible = False
         '
         'TextBox23
         '
@@ -413,7 +408,6 @@ Partial Class Form1
         Me.TextBox23.Size = New System.Drawing.Size(60, 20)
         Me.TextBox23.TabStop = False
         Me.TextBox23.Text = "%"
-        Me.TextBox23.Visible = False
         '
         'RichTextBox2
         '
