@@ -365,7 +365,6 @@ Partial Class Form1
         Me.TextBox16.ReadOnly = True
         Me.TextBox16.Size = New System.Drawing.Size(80, 20)
         Me.TextBox16.TabIndex = 12
-        Me.TextBox16.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'TextBox14
         '
