@@ -46,9 +46,9 @@ Partial Public Class Form1
             End If
         End If
 
-        ' Calc runs only when both stored inputs are in range; otherwise the zeroed outputs are
-        ' displayed below.
-        If (Runoff_Input >= 0 And Runoff_Input <= 2) And (BMPefficiency_Input >= 0 And BMPefficiency_Input <= 100) Then 'Check that both BMP size and efficiency are within range'
+        ' Calc runs only when both entries are numbers and both stored inputs are in range;
+        ' otherwise the zeroed outputs are displayed below.
+        If IsNumeric(TextBox15.Text) And IsNumeric(TextBox17.Text) And (Runoff_Input >= 0 And Runoff_Input <= 2) And (BMPefficiency_Input >= 0 And BMPefficiency_Input <= 100) Then 'Check that both BMP size and efficiency are within range'
             Calc(LandUse, BMP, Pollutant, Runoff_Input, BMPefficiency_Input, Infiltration, FilterCourse) 'If both are within range, call the Calc function to calculate'
         End If
         TextBox18.Text = BMPefficiency_Output 'Display the BMP efficiency'
@@ -67,9 +67,9 @@ Partial Public Class Form1
         TextBox15.ForeColor = Color.Black 'Change the font color to black when a valid entry is present in the textbox'
 
 
-        ' Runs on every keystroke, so an empty box or a partial entry such as "-" or "." shows
-        ' this message.
-        If Not IsDBNull(TextBox15.Text) Then 'Check that BMP sizeinput is a number'
+        ' Runs on every keystroke, so a partial entry such as "-" or "." shows this message; an
+        ' empty box does not.
+        If Not String.IsNullOrEmpty(TextBox15.Text) Then 'Check that BMP sizeinput is a number'
             If Not IsNumeric(TextBox15.Text) Then
                 MsgBox("Please enter numbers only.", MsgBoxStyle.Information)
                 TextBox18.Text = "" 'Clear the textbox for BMP efficiency'
@@ -91,7 +91,7 @@ Partial Public Class Form1
     Private Sub TextBox17_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox17.TextChanged 'BMP efficiency textbox'
         TextBox17.ForeColor = Color.Black 'Change the font color to black when a valid entry is present in the textbox'
 
-        If Not IsDBNull(TextBox17.Text) Then 'Check that BMP efficiency input is a number'
+        If Not String.IsNullOrEmpty(TextBox17.Text) Then 'Check that BMP efficiency input is a number'
             If Not IsNumeric(TextBox17.Text) Then
                 MsgBox("Please enter numbers only.", MsgBoxStyle.Information)
                 TextBox16.Text = "" 'Clear the textbox for Runoff output'

@@ -86,14 +86,14 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub NonNumericEntryKeepsTheLastNumberAndRangesAreChecked()
+    Public Sub NonNumericEntryIsNotCalculatedAndRangesAreChecked()
         Using catcher As New MessageCatcher()
             Window.TextBox15.Text = "0.15"
             Window.TextBox17.Text = "26"
             Window.TextBox15.Text = "a"
             Window.TextBox17.Text = "b"
             Window.Button2.PerformClick()
-            Assert.Equal({"26", "", "0.15", ""}, Outputs())
+            Assert.Equal({"0", "", "0", ""}, Outputs())
             Window.TextBox15.Text = "2.5"
             Window.TextBox17.Text = "101"
             AssertMessages(catcher, "Please enter numbers only.", "Please enter numbers only.", "Please check BMP size input", "Please check BMP efficiency input",
