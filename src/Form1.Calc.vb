@@ -3532,7 +3532,7 @@ Partial Public Class Form1
                     ' Volume reduction at the depth just found, on the same line through the
                     ' origin as the volume row. Example: a Runoff_Output of 0.05 with a first
                     ' volume value of 38 gives 0.5 * 38 = 19.
-                    VolumeReduction_Output2 = Math.Round(CDbl((Runoff_Output / RunoffArray(0))) * VolumeReductionArray(0))
+                    VolumeReduction_Output2 = Math.Round(Runoff_Output / RunoffArray(0) * VolumeReductionArray(0))
                 End If
             ElseIf BMPefficiency_input > RunOffData(0) And BMPefficiency_input <= RunOffData(1) Then
                 ' Each segment branch needs the value to rise strictly across the segment: the
@@ -3540,7 +3540,7 @@ Partial Public Class Form1
                 ' RunOffData(i+1) - RunOffData(i) is never zero in this chain, and a flat stretch
                 ' of a row is passed over. Example: with 19 at 0.1 and 33 at 0.2, a target of 26
                 ' returns 0.1 + 0.1 * 7 / 14 = 0.15.
-                Runoff_Output = CDbl((RunoffArray(0)) + (RunoffArray(1) - RunoffArray(0)) * (BMPefficiency_input - RunOffData(0)) / (RunOffData(1) - RunOffData(0)))
+                Runoff_Output = RunoffArray(0) + (RunoffArray(1) - RunoffArray(0)) * (BMPefficiency_input - RunOffData(0)) / (RunOffData(1) - RunOffData(0))
                 If bmp = 4 Or bmp = 5 Then
                     ' The volume reduction is interpolated at the computed depth, not at the
                     ' target percent, so it follows the shape of the volume row rather than the
@@ -3549,32 +3549,32 @@ Partial Public Class Form1
                     VolumeReduction_Output2 = Math.Round(VolumeReductionArray(0) + (VolumeReductionArray(1) - VolumeReductionArray(0)) * (Runoff_Output - RunoffArray(0)) / (RunoffArray(1) - RunoffArray(0)))
                 End If
             ElseIf BMPefficiency_input > RunOffData(1) And BMPefficiency_input <= RunOffData(2) Then
-                Runoff_Output = CDbl((RunoffArray(1)) + (RunoffArray(2) - RunoffArray(1)) * (BMPefficiency_input - RunOffData(1)) / (RunOffData(2) - RunOffData(1)))
+                Runoff_Output = RunoffArray(1) + (RunoffArray(2) - RunoffArray(1)) * (BMPefficiency_input - RunOffData(1)) / (RunOffData(2) - RunOffData(1))
                 If bmp = 4 Or bmp = 5 Then
                     VolumeReduction_Output2 = Math.Round(VolumeReductionArray(1) + (VolumeReductionArray(2) - VolumeReductionArray(1)) * (Runoff_Output - RunoffArray(1)) / (RunoffArray(2) - RunoffArray(1)))
                 End If
             ElseIf BMPefficiency_input > RunOffData(2) And BMPefficiency_input <= RunOffData(3) Then
-                Runoff_Output = CDbl((RunoffArray(2)) + (RunoffArray(3) - RunoffArray(2)) * (BMPefficiency_input - RunOffData(2)) / (RunOffData(3) - RunOffData(2)))
+                Runoff_Output = RunoffArray(2) + (RunoffArray(3) - RunoffArray(2)) * (BMPefficiency_input - RunOffData(2)) / (RunOffData(3) - RunOffData(2))
                 If bmp = 4 Or bmp = 5 Then
                     VolumeReduction_Output2 = Math.Round(VolumeReductionArray(2) + (VolumeReductionArray(3) - VolumeReductionArray(2)) * (Runoff_Output - RunoffArray(2)) / (RunoffArray(3) - RunoffArray(2)))
                 End If
             ElseIf BMPefficiency_input > RunOffData(3) And BMPefficiency_input <= RunOffData(4) Then
-                Runoff_Output = CDbl((RunoffArray(3)) + (RunoffArray(4) - RunoffArray(3)) * (BMPefficiency_input - RunOffData(3)) / (RunOffData(4) - RunOffData(3)))
+                Runoff_Output = RunoffArray(3) + (RunoffArray(4) - RunoffArray(3)) * (BMPefficiency_input - RunOffData(3)) / (RunOffData(4) - RunOffData(3))
                 If bmp = 4 Or bmp = 5 Then
                     VolumeReduction_Output2 = Math.Round(VolumeReductionArray(3) + (VolumeReductionArray(4) - VolumeReductionArray(3)) * (Runoff_Output - RunoffArray(3)) / (RunoffArray(4) - RunoffArray(3)))
                 End If
             ElseIf BMPefficiency_input > RunOffData(4) And BMPefficiency_input <= RunOffData(5) Then
-                Runoff_Output = CDbl((RunoffArray(4)) + (RunoffArray(5) - RunoffArray(4)) * (BMPefficiency_input - RunOffData(4)) / (RunOffData(5) - RunOffData(4)))
+                Runoff_Output = RunoffArray(4) + (RunoffArray(5) - RunoffArray(4)) * (BMPefficiency_input - RunOffData(4)) / (RunOffData(5) - RunOffData(4))
                 If bmp = 4 Or bmp = 5 Then
                     VolumeReduction_Output2 = Math.Round(VolumeReductionArray(4) + (VolumeReductionArray(5) - VolumeReductionArray(4)) * (Runoff_Output - RunoffArray(4)) / (RunoffArray(5) - RunoffArray(4)))
                 End If
             ElseIf BMPefficiency_input > RunOffData(5) And BMPefficiency_input <= RunOffData(6) Then
-                Runoff_Output = CDbl((RunoffArray(5)) + (RunoffArray(6) - RunoffArray(5)) * (BMPefficiency_input - RunOffData(5)) / (RunOffData(6) - RunOffData(5)))
+                Runoff_Output = RunoffArray(5) + (RunoffArray(6) - RunoffArray(5)) * (BMPefficiency_input - RunOffData(5)) / (RunOffData(6) - RunOffData(5))
                 If bmp = 4 Or bmp = 5 Then
                     VolumeReduction_Output2 = Math.Round(VolumeReductionArray(5) + (VolumeReductionArray(6) - VolumeReductionArray(5)) * (Runoff_Output - RunoffArray(5)) / (RunoffArray(6) - RunoffArray(5)))
                 End If
             ElseIf BMPefficiency_input > RunOffData(6) And BMPefficiency_input <= RunOffData(7) Then
-                Runoff_Output = CDbl((RunoffArray(6)) + (RunoffArray(7) - RunoffArray(6)) * (BMPefficiency_input - RunOffData(6)) / (RunOffData(7) - RunOffData(6)))
+                Runoff_Output = RunoffArray(6) + (RunoffArray(7) - RunoffArray(6)) * (BMPefficiency_input - RunOffData(6)) / (RunOffData(7) - RunOffData(6))
                 If bmp = 4 Or bmp = 5 Then
                     VolumeReduction_Output2 = Math.Round(VolumeReductionArray(6) + (VolumeReductionArray(7) - VolumeReductionArray(6)) * (Runoff_Output - RunoffArray(6)) / (RunoffArray(7) - RunoffArray(6)))
                 End If
@@ -3590,35 +3590,35 @@ Partial Public Class Form1
             ElseIf BMPefficiency_input >= RunOffData(0) And BMPefficiency_input <= RunOffData(1) And RunOffData(0) = RunOffData(1) Then
                 Runoff_Output = BMPefficiency_input / RunOffData(0) * RunoffArray(0)
                 If bmp = 4 Or bmp = 5 Then
-                    VolumeReduction_Output2 = Math.Round(CDbl((Runoff_Output / RunoffArray(0))) * VolumeReductionArray(0))
+                    VolumeReduction_Output2 = Math.Round(Runoff_Output / RunoffArray(0) * VolumeReductionArray(0))
                 End If
             ElseIf BMPefficiency_input >= RunOffData(1) And BMPefficiency_input <= RunOffData(2) And RunOffData(1) = RunOffData(2) Then
-                Runoff_Output = CDbl((RunoffArray(0)) + (RunoffArray(1) - RunoffArray(0)) * (BMPefficiency_input - RunOffData(0)) / (RunOffData(1) - RunOffData(0)))
+                Runoff_Output = RunoffArray(0) + (RunoffArray(1) - RunoffArray(0)) * (BMPefficiency_input - RunOffData(0)) / (RunOffData(1) - RunOffData(0))
                 If bmp = 4 Or bmp = 5 Then
                     VolumeReduction_Output2 = Math.Round(VolumeReductionArray(0) + (VolumeReductionArray(1) - VolumeReductionArray(0)) * (Runoff_Output - RunoffArray(0)) / (RunoffArray(1) - RunoffArray(0)))
                 End If
             ElseIf BMPefficiency_input >= RunOffData(2) And BMPefficiency_input <= RunOffData(3) And RunOffData(2) = RunOffData(3) Then
-                Runoff_Output = CDbl((RunoffArray(1)) + (RunoffArray(2) - RunoffArray(1)) * (BMPefficiency_input - RunOffData(1)) / (RunOffData(2) - RunOffData(1)))
+                Runoff_Output = RunoffArray(1) + (RunoffArray(2) - RunoffArray(1)) * (BMPefficiency_input - RunOffData(1)) / (RunOffData(2) - RunOffData(1))
                 If bmp = 4 Or bmp = 5 Then
                     VolumeReduction_Output2 = Math.Round(VolumeReductionArray(1) + (VolumeReductionArray(2) - VolumeReductionArray(1)) * (Runoff_Output - RunoffArray(1)) / (RunoffArray(2) - RunoffArray(1)))
                 End If
             ElseIf BMPefficiency_input >= RunOffData(3) And BMPefficiency_input <= RunOffData(4) And RunOffData(3) = RunOffData(4) Then
-                Runoff_Output = CDbl((RunoffArray(2)) + (RunoffArray(3) - RunoffArray(2)) * (BMPefficiency_input - RunOffData(2)) / (RunOffData(3) - RunOffData(2)))
+                Runoff_Output = RunoffArray(2) + (RunoffArray(3) - RunoffArray(2)) * (BMPefficiency_input - RunOffData(2)) / (RunOffData(3) - RunOffData(2))
                 If bmp = 4 Or bmp = 5 Then
                     VolumeReduction_Output2 = Math.Round(VolumeReductionArray(2) + (VolumeReductionArray(3) - VolumeReductionArray(2)) * (Runoff_Output - RunoffArray(2)) / (RunoffArray(3) - RunoffArray(2)))
                 End If
             ElseIf BMPefficiency_input >= RunOffData(4) And BMPefficiency_input <= RunOffData(5) And RunOffData(4) = RunOffData(5) Then
-                Runoff_Output = CDbl((RunoffArray(3)) + (RunoffArray(4) - RunoffArray(3)) * (BMPefficiency_input - RunOffData(3)) / (RunOffData(4) - RunOffData(3)))
+                Runoff_Output = RunoffArray(3) + (RunoffArray(4) - RunoffArray(3)) * (BMPefficiency_input - RunOffData(3)) / (RunOffData(4) - RunOffData(3))
                 If bmp = 4 Or bmp = 5 Then
                     VolumeReduction_Output2 = Math.Round(VolumeReductionArray(3) + (VolumeReductionArray(4) - VolumeReductionArray(3)) * (Runoff_Output - RunoffArray(3)) / (RunoffArray(4) - RunoffArray(3)))
                 End If
             ElseIf BMPefficiency_input >= RunOffData(5) And BMPefficiency_input <= RunOffData(6) And RunOffData(5) = RunOffData(6) Then
-                Runoff_Output = CDbl((RunoffArray(4)) + (RunoffArray(5) - RunoffArray(4)) * (BMPefficiency_input - RunOffData(4)) / (RunOffData(5) - RunOffData(4)))
+                Runoff_Output = RunoffArray(4) + (RunoffArray(5) - RunoffArray(4)) * (BMPefficiency_input - RunOffData(4)) / (RunOffData(5) - RunOffData(4))
                 If bmp = 4 Or bmp = 5 Then
                     VolumeReduction_Output2 = Math.Round(VolumeReductionArray(4) + (VolumeReductionArray(5) - VolumeReductionArray(4)) * (Runoff_Output - RunoffArray(4)) / (RunoffArray(5) - RunoffArray(4)))
                 End If
             ElseIf BMPefficiency_input >= RunOffData(6) And BMPefficiency_input <= RunOffData(7) And RunOffData(6) = RunOffData(7) Then
-                Runoff_Output = CDbl((RunoffArray(5)) + (RunoffArray(6) - RunoffArray(5)) * (BMPefficiency_input - RunOffData(5)) / (RunOffData(6) - RunOffData(5)))
+                Runoff_Output = RunoffArray(5) + (RunoffArray(6) - RunoffArray(5)) * (BMPefficiency_input - RunOffData(5)) / (RunOffData(6) - RunOffData(5))
                 If bmp = 4 Or bmp = 5 Then
                     VolumeReduction_Output2 = Math.Round(VolumeReductionArray(5) + (VolumeReductionArray(6) - VolumeReductionArray(5)) * (Runoff_Output - RunoffArray(5)) / (RunoffArray(6) - RunoffArray(5)))
                 End If

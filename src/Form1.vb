@@ -57,11 +57,11 @@ Partial Public Class Form1
         ListBox3.SelectedIndex = 0
         ListBox4.SelectedIndex = 0
         ListBox5.SelectedIndex = 0
-        TextBox17.Text = CStr(0)
+        TextBox17.Text = "0"
         ' Silver matches the colour used for inactive lists, so these zeroes read as greyed out.
         TextBox17.ForeColor = Color.Silver
 
-        TextBox15.Text = CStr(0)
+        TextBox15.Text = "0"
         TextBox15.ForeColor = Color.Silver
 
         TextBox16.Text = ""
