@@ -162,7 +162,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub ListBox5_SelectedIndexChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox5.SelectedIndexChanged
+    Private Sub ListBox5_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox5.SelectedIndexChanged
         If ListBox5.SelectedIndex = 0 Then
             FilterCourse = 0
         ElseIf ListBox5.SelectedIndex = 1 Then
